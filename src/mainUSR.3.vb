@@ -343,6 +343,7 @@ Partial Public Class mainUSR
     Private Sub ScDelayLabel_Click(sender As Object, e As EventArgs) Handles ScDelayLabel.Click
         Dim DelaysDialog = New DelaysDialog
 
+        If SURstatus = "Connected" Then
         DelaysDialog.ScDelayNumericUpDown.Value = SURscDelay
         DelaysDialog.ShowDialog()
 
@@ -368,6 +369,7 @@ Partial Public Class mainUSR
             End If
             Cursor = Cursors.Default
             Refresh()
+        End If
         Else
             MsgBox("'Connect' USR before proceding")
 
