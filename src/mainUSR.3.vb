@@ -381,6 +381,7 @@ Partial Public Class mainUSR
 
         If SURstatus = "Connected" Then
             ToolStripProgressBarDownload.Value = 0
+            ToolStripProgressBarDownload.Maximum = 60
 
             Dim EEpromFilename, line1, line2base, line3base, line4base, line5base, filename, TextLine00, TextLineaa, TextLine As String
             Dim OF1 As New OpenFileDialog

@@ -147,6 +147,8 @@ Public Class MainWindowTests
                         "20:  00 33 00 00 00 03 00 00 00 00 10 05 00 09 00 11",
                         "30:  00 00 00 00 00 00 00 00 00 00 00 00 00 00 00 00"})
                     Connect(w, rx)
+                    ' A download leaves the progress bar's Maximum at the record count.
+                    Answering(Sub() w.DownloadStripMenuItem.PerformClick(), ChooseFile(file & ".data"))
                     Dim seen = Answering(Sub() w.OpenToolStripMenuItem.PerformClick(), ChooseFile(file), Press("Yes"))
                     Assert.Equal("Clone", seen(1))
                     Assert.Equal(" 31", w.Ch1Label.Text)
