@@ -1,5 +1,3 @@
-Imports System.IO
-
 Partial Public Class mainUSR
     Inherits System.Windows.Forms.Form
 

@@ -23,8 +23,6 @@
 ' - h!: the line reads the echo; the next download goes at 57600, and the receiver returns to
 '   9600 after it.
 ' Anything else answers ? and CR LF.
-Imports System.Globalization
-Imports System.IO
 
 Module UsrSim
     Const SerialNumber As String = "4711"
