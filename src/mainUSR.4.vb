@@ -10,15 +10,15 @@ Partial Public Class mainUSR
     End Sub
 
     ''' <summary>
-    ''' Sends a command and returns the reply line without CR LF. No reply within ChrDelay ms, a
-    ''' closed port, or a reply that does not begin with the echo sets SURstatus to "Error".
+    ''' Sends a command and returns the reply line without CR LF. No reply within ChrDelay ms (the
+    ''' port's ReadTimeout), a closed port, or a reply that does not begin with the echo sets
+    ''' SURstatus to "Error".
     ''' </summary>
     Private Function SURreply(ByVal command As String) As String
         Dim reply As String = ""
 
         Try
             SURcommand(command)
-            serialPort.ReadTimeout = ChrDelay
             reply = serialPort.ReadLine().TrimEnd(Chr(13))
             If Not reply.StartsWith(command) Then
                 SURstatus = "Error"
@@ -74,6 +74,7 @@ Partial Public Class mainUSR
         Try
             If serialPort.IsOpen Then serialPort.Close()
             serialPort.PortName = connectForm.ddPort.Text
+            serialPort.ReadTimeout = ChrDelay
             serialPort.Open()
             SURstatus = "Connected"
             ResetAndRefresh()
@@ -94,9 +95,9 @@ Partial Public Class mainUSR
         Dim a, i As Integer
 
         Try
+            ' SURcommand discards what came in during the wait before it sends i?.
             SURcommand(Chr(27))
             Thread.Sleep(ESCdelay)
-            serialPort.DiscardInBuffer()
             ReadSURinfo()
             If SURstatus = "Error" Then Exit Sub
 
