@@ -419,6 +419,7 @@ Partial Public Class mainUSR
                 FileClose(1)
 
             Catch ex As Exception
+                FileClose(1)
                 MessageBox.Show(ex.Message)
                 Exit Sub
             End Try
@@ -565,11 +566,12 @@ Partial Public Class mainUSR
 
             Catch ex As Exception
                 SURstatus = "Error"
+                MessageBox.Show(ex.Message)
             End Try
 
             FileClose(1)
 
-            SURoutputText.Text = "Done"
+            If SURstatus <> "Error" Then SURoutputText.Text = "Done"
 
         Else
             MsgBox("'Connect' USR before proceding")

@@ -110,13 +110,19 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub ValueClickWhileNotConnectedWritesNothing()
-        Run(Sub(w)
-                Dim seen = Answering(Sub() ClickOn(w.ScDelayLabel), Press("OK"))
-                Assert.Equal({"QuaviVik"}, seen)
-                Assert.Equal("----", w.ScDelayLabel.Text)
-                Assert.Equal("Not Connected", w.ToolStripStatusSUR.Text)
-            End Sub)
+    Public Sub ValueClickWritesNothingWhenNotConnectedOrCancelled()
+        Using rx As New Receiver()
+            Run(Sub(w)
+                    Dim seen = Answering(Sub() ClickOn(w.ScDelayLabel), Press("OK"))
+                    Assert.Equal({"QuaviVik"}, seen)
+                    Assert.Equal("----", w.ScDelayLabel.Text)
+                    Assert.Equal("Not Connected", w.ToolStripStatusSUR.Text)
+                    Connect(w, rx)
+                    seen = Answering(Sub() ClickOn(w.ScDelayLabel), Press("Cancel"))
+                    Assert.Equal({"Delay Settings"}, seen)
+                    Assert.Equal("25", w.ScDelayLabel.Text)
+                End Sub)
+        End Using
     End Sub
 
     <Fact>
@@ -174,6 +180,11 @@ Public Class MainWindowTests
                     Answering(Sub() w.OpenToolStripMenuItem.PerformClick(), ChooseFile(file), Press("OK"))
                     w.ConSyncButton.PerformClick()
                     Assert.Equal(" 35", w.Ch1Label.Text)
+                    ' A file that ends before its six lines must not stay open for Save.
+                    IO.File.WriteAllLines(file, {"[EEPROM]", "[4712]"})
+                    Answering(Sub() w.OpenToolStripMenuItem.PerformClick(), ChooseFile(file), Press("OK"))
+                    Answering(Sub() w.SaveToolStripMenuItem.PerformClick(), ChooseFile(file & ".ee"))
+                    Assert.Equal(19, IO.File.ReadAllLines(file & ".ee").Length)
                 End Sub)
         End Using
     End Sub
