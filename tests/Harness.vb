@@ -121,6 +121,13 @@ Public Module Ui
     End Function
 
     ''' <summary>
+    ''' A new file name in the temporary folder.
+    ''' </summary>
+    Public Function NewFile() As String
+        Return Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
+    End Function
+
+    ''' <summary>
     ''' Connects the main window to the receiver through the Connect dialog.
     ''' </summary>
     Public Sub Connect(window As mainUSR, rx As Receiver)

@@ -129,7 +129,7 @@ Public Class MainWindowTests
     Public Sub SaveWritesTheEEImage()
         Using rx As New Receiver()
             Run(Sub(w)
-                    Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
+                    Dim file = NewFile()
                     Connect(w, rx)
                     Answering(Sub() w.SaveToolStripMenuItem.PerformClick(), ChooseFile(file))
                     Dim lines = IO.File.ReadAllLines(file)
@@ -146,7 +146,7 @@ Public Class MainWindowTests
     Public Sub CloneWritesTheEEFile()
         Using rx As New Receiver()
             Run(Sub(w)
-                    Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
+                    Dim file = NewFile()
                     IO.File.WriteAllLines(file, {"[EEPROM]", "[4712]",
                         "00:  00 02 14 1E 28 32 3C 46 50 5A 64 6E 78 82 8C 04",
                         "10:  00 00 00 00 00 00 00 00 00 00 00 00 00 00 00 00",
@@ -174,7 +174,7 @@ Public Class MainWindowTests
     Public Sub CloneRefusesAFileThatIsNoEEImage()
         Using rx As New Receiver()
             Run(Sub(w)
-                    Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
+                    Dim file = NewFile()
                     IO.File.WriteAllLines(file, {"[XTABLE]", "[4712]", "00:  00 02 14 1E 28 32 3C 46 50 5A 64 6E 78 82 8C 04"})
                     Connect(w, rx)
                     Answering(Sub() w.OpenToolStripMenuItem.PerformClick(), ChooseFile(file), Press("OK"))

@@ -1,9 +1,5 @@
 Public Class MenuTests
 
-    Private Shared Function NewFile() As String
-        Return Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
-    End Function
-
     <Fact>
     Public Sub AboutOpens()
         Run(Sub(w)
