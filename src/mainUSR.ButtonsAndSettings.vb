@@ -92,19 +92,19 @@ Partial Public Class mainUSR
     Private Sub PIMINLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PIMINLabel.Click
 
         Dim EEvalue As String
-        Dim i As PIMINDialog
+        Dim dialog As PIMINDialog
 
-        i = New PIMINDialog
+        dialog = New PIMINDialog
 
         If SURstatus = "Connected" Then
             ' The stored byte is scaled up for display, so stored 40 shows as 200. The result must
             ' lie within the dialog's Minimum and Maximum, or NumericUpDown throws.
-            i.PIMINNumericUpDown.Value = SURpimin * 5
-            i.ShowDialog()
-            If i.DialogResult = Windows.Forms.DialogResult.OK Then
+            dialog.PIMINNumericUpDown.Value = SURpimin * 5
+            dialog.ShowDialog()
+            If dialog.DialogResult = Windows.Forms.DialogResult.OK Then
                 ' Int truncates, so 203 gives 40 and is written as "28". The read-back then shows
                 ' 200, the next lower multiple of 5.
-                EEvalue = Hex(Int(i.PIMINNumericUpDown.Value / 5))
+                EEvalue = Hex(Int(dialog.PIMINNumericUpDown.Value / 5))
                 If Len(EEvalue) = 1 Then
                     EEvalue = "0" & EEvalue
                 End If
@@ -141,17 +141,17 @@ Partial Public Class mainUSR
     Private Sub PIMAXLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PIMAXLabel.Click
 
         Dim EEvalue As String
-        Dim i As PIMAXDialog
+        Dim dialog As PIMAXDialog
 
-        i = New PIMAXDialog
+        dialog = New PIMAXDialog
 
         If SURstatus = "Connected" Then
             ' Stored 50 shows as 1000.
-            i.PIMAXNumericUpDown.Value = SURpimax * 20
-            i.ShowDialog()
-            If i.DialogResult = Windows.Forms.DialogResult.OK Then
+            dialog.PIMAXNumericUpDown.Value = SURpimax * 20
+            dialog.ShowDialog()
+            If dialog.DialogResult = Windows.Forms.DialogResult.OK Then
                 ' Int truncates, so 1010 / 20 = 50.5 gives 50 and is written as "32".
-                EEvalue = Hex(Int(i.PIMAXNumericUpDown.Value / 20))
+                EEvalue = Hex(Int(dialog.PIMAXNumericUpDown.Value / 20))
                 If Len(EEvalue) = 1 Then
                     EEvalue = "0" & EEvalue
                 End If
@@ -179,20 +179,20 @@ Partial Public Class mainUSR
     Private Sub GainLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GainLabel.Click
 
         Dim EEvalue As String
-        Dim i As GainDialog
+        Dim dialog As GainDialog
 
-        i = New GainDialog
+        dialog = New GainDialog
 
         If SURstatus = "Connected" Then
-            i.GainNumericUpDown.Value = SURgain
-            i.ShowDialog()
-            If i.DialogResult = Windows.Forms.DialogResult.OK Then
+            dialog.GainNumericUpDown.Value = SURgain
+            dialog.ShowDialog()
+            If dialog.DialogResult = Windows.Forms.DialogResult.OK Then
                 ' Gain is capped at 50 before encoding, so 63 is written as 50, or "32". Gain has
                 ' no scaling, so the label shows the raw byte.
-                If i.GainNumericUpDown.Value > 50 Then
-                    i.GainNumericUpDown.Value = 50
+                If dialog.GainNumericUpDown.Value > 50 Then
+                    dialog.GainNumericUpDown.Value = 50
                 End If
-                EEvalue = Hex(Int(i.GainNumericUpDown.Value))
+                EEvalue = Hex(Int(dialog.GainNumericUpDown.Value))
                 If Len(EEvalue) = 1 Then
                     EEvalue = "0" & EEvalue
                 End If
@@ -220,16 +220,16 @@ Partial Public Class mainUSR
     Private Sub FilterLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterLabel.Click
 
         Dim EEvalue As String
-        Dim i As FilterDialog
+        Dim dialog As FilterDialog
 
-        i = New FilterDialog
+        dialog = New FilterDialog
 
         If SURstatus = "Connected" Then
-            i.FilterNumericUpDown.Value = SURfilter
-            i.ShowDialog()
-            If i.DialogResult = Windows.Forms.DialogResult.OK Then
+            dialog.FilterNumericUpDown.Value = SURfilter
+            dialog.ShowDialog()
+            If dialog.DialogResult = Windows.Forms.DialogResult.OK Then
                 ' Filter is written as a raw byte, with no scaling and no cap.
-                EEvalue = Hex(Int(i.FilterNumericUpDown.Value))
+                EEvalue = Hex(Int(dialog.FilterNumericUpDown.Value))
                 If Len(EEvalue) = 1 Then
                     EEvalue = "0" & EEvalue
                 End If
