@@ -18,23 +18,23 @@ Partial Public Class mainUSR
                 ' Inverse of the display formula: 45.5 gives (45.5 - 30) * 2 = 31, which is "1F".
                 ' Int truncates, so 45.7 also gives 31. Hex adds no leading zero, so the next step
                 ' pads to the two digits WriteEE is given.
-                Dim strCommand As String = Hex(Int((ChDialog.ChNumericUpDown.Value - 30) * 2))
+                Dim EEvalue As String = Hex(Int((ChDialog.ChNumericUpDown.Value - 30) * 2))
 
-                If Len(strCommand) = 1 Then
-                    strCommand = "0" & strCommand
+                If Len(EEvalue) = 1 Then
+                    EEvalue = "0" & EEvalue
                 End If
                 Cursor = Cursors.WaitCursor
-                WriteEE("08", strCommand)
+                WriteEE("08", EEvalue)
                 ' Skips the read-back when the write left SURstatus at "Error".
                 If SURstatus <> "Error" Then
                     ' The stored value comes from reading the address back, not from the dialog,
                     ' so Freq and EEimage hold what the device actually kept.
-                    strCommand = ReadEE("08")
-                    SURoutputText.Text = strCommand
+                    EEvalue = ReadEE("08")
+                    SURoutputText.Text = EEvalue
 
                     If SURstatus <> "Error" Then
                         ' Characters 4-5 of the ReadEE reply hold the data byte in hex.
-                        Freq(8) = Convert.ToInt16(Mid(strCommand, 4, 2), 16)
+                        Freq(8) = Convert.ToInt16(Mid(EEvalue, 4, 2), 16)
                         EEimage(8) = Freq(8)
                         Ch8Label.Text = Str((Freq(8) / 2) + 30)
                     End If
@@ -58,19 +58,19 @@ Partial Public Class mainUSR
 
             If ChDialog.DialogResult = Windows.Forms.DialogResult.OK Then
 
-                Dim strCommand As String = Hex(Int((ChDialog.ChNumericUpDown.Value - 30) * 2))
+                Dim EEvalue As String = Hex(Int((ChDialog.ChNumericUpDown.Value - 30) * 2))
 
-                If Len(strCommand) = 1 Then
-                    strCommand = "0" & strCommand
+                If Len(EEvalue) = 1 Then
+                    EEvalue = "0" & EEvalue
                 End If
                 Cursor = Cursors.WaitCursor
-                WriteEE("09", strCommand)
+                WriteEE("09", EEvalue)
                 If SURstatus <> "Error" Then
-                    strCommand = ReadEE("09")
-                    SURoutputText.Text = strCommand
+                    EEvalue = ReadEE("09")
+                    SURoutputText.Text = EEvalue
 
                     If SURstatus <> "Error" Then
-                        Freq(9) = Convert.ToInt16(Mid(strCommand, 4, 2), 16)
+                        Freq(9) = Convert.ToInt16(Mid(EEvalue, 4, 2), 16)
                         EEimage(9) = Freq(9)
                         Ch9Label.Text = Str((Freq(9) / 2) + 30)
                     End If
@@ -93,19 +93,19 @@ Partial Public Class mainUSR
 
             If ChDialog.DialogResult = Windows.Forms.DialogResult.OK Then
 
-                Dim strCommand As String = Hex(Int((ChDialog.ChNumericUpDown.Value - 30) * 2))
+                Dim EEvalue As String = Hex(Int((ChDialog.ChNumericUpDown.Value - 30) * 2))
 
-                If Len(strCommand) = 1 Then
-                    strCommand = "0" & strCommand
+                If Len(EEvalue) = 1 Then
+                    EEvalue = "0" & EEvalue
                 End If
                 Cursor = Cursors.WaitCursor
-                WriteEE("0a", strCommand)
+                WriteEE("0a", EEvalue)
                 If SURstatus <> "Error" Then
-                    strCommand = ReadEE("0a")
-                    SURoutputText.Text = strCommand
+                    EEvalue = ReadEE("0a")
+                    SURoutputText.Text = EEvalue
 
                     If SURstatus <> "Error" Then
-                        Freq(10) = Convert.ToInt16(Mid(strCommand, 4, 2), 16)
+                        Freq(10) = Convert.ToInt16(Mid(EEvalue, 4, 2), 16)
                         EEimage(10) = Freq(10)
                         Ch10Label.Text = Str((Freq(10) / 2) + 30)
                     End If
@@ -128,19 +128,19 @@ Partial Public Class mainUSR
 
             If ChDialog.DialogResult = Windows.Forms.DialogResult.OK Then
 
-                Dim strCommand As String = Hex(Int((ChDialog.ChNumericUpDown.Value - 30) * 2))
+                Dim EEvalue As String = Hex(Int((ChDialog.ChNumericUpDown.Value - 30) * 2))
 
-                If Len(strCommand) = 1 Then
-                    strCommand = "0" & strCommand
+                If Len(EEvalue) = 1 Then
+                    EEvalue = "0" & EEvalue
                 End If
                 Cursor = Cursors.WaitCursor
-                WriteEE("0b", strCommand)
+                WriteEE("0b", EEvalue)
                 If SURstatus <> "Error" Then
-                    strCommand = ReadEE("0b")
-                    SURoutputText.Text = strCommand
+                    EEvalue = ReadEE("0b")
+                    SURoutputText.Text = EEvalue
 
                     If SURstatus <> "Error" Then
-                        Freq(11) = Convert.ToInt16(Mid(strCommand, 4, 2), 16)
+                        Freq(11) = Convert.ToInt16(Mid(EEvalue, 4, 2), 16)
                         EEimage(11) = Freq(11)
                         Ch11Label.Text = Str((Freq(11) / 2) + 30)
                     End If
@@ -163,19 +163,19 @@ Partial Public Class mainUSR
 
             If ChDialog.DialogResult = Windows.Forms.DialogResult.OK Then
 
-                Dim strCommand As String = Hex(Int((ChDialog.ChNumericUpDown.Value - 30) * 2))
+                Dim EEvalue As String = Hex(Int((ChDialog.ChNumericUpDown.Value - 30) * 2))
 
-                If Len(strCommand) = 1 Then
-                    strCommand = "0" & strCommand
+                If Len(EEvalue) = 1 Then
+                    EEvalue = "0" & EEvalue
                 End If
                 Cursor = Cursors.WaitCursor
-                WriteEE("0c", strCommand)
+                WriteEE("0c", EEvalue)
                 If SURstatus <> "Error" Then
-                    strCommand = ReadEE("0c")
-                    SURoutputText.Text = strCommand
+                    EEvalue = ReadEE("0c")
+                    SURoutputText.Text = EEvalue
 
                     If SURstatus <> "Error" Then
-                        Freq(12) = Convert.ToInt16(Mid(strCommand, 4, 2), 16)
+                        Freq(12) = Convert.ToInt16(Mid(EEvalue, 4, 2), 16)
                         EEimage(12) = Freq(12)
                         Ch12Label.Text = Str((Freq(12) / 2) + 30)
                     End If
@@ -198,19 +198,19 @@ Partial Public Class mainUSR
 
             If ChDialog.DialogResult = Windows.Forms.DialogResult.OK Then
 
-                Dim strCommand As String = Hex(Int((ChDialog.ChNumericUpDown.Value - 30) * 2))
+                Dim EEvalue As String = Hex(Int((ChDialog.ChNumericUpDown.Value - 30) * 2))
 
-                If Len(strCommand) = 1 Then
-                    strCommand = "0" & strCommand
+                If Len(EEvalue) = 1 Then
+                    EEvalue = "0" & EEvalue
                 End If
                 Cursor = Cursors.WaitCursor
-                WriteEE("0d", strCommand)
+                WriteEE("0d", EEvalue)
                 If SURstatus <> "Error" Then
-                    strCommand = ReadEE("0d")
-                    SURoutputText.Text = strCommand
+                    EEvalue = ReadEE("0d")
+                    SURoutputText.Text = EEvalue
 
                     If SURstatus <> "Error" Then
-                        Freq(13) = Convert.ToInt16(Mid(strCommand, 4, 2), 16)
+                        Freq(13) = Convert.ToInt16(Mid(EEvalue, 4, 2), 16)
                         EEimage(13) = Freq(13)
                         Ch13Label.Text = Str((Freq(13) / 2) + 30)
                     End If
@@ -235,19 +235,19 @@ Partial Public Class mainUSR
 
             If ChDialog.DialogResult = Windows.Forms.DialogResult.OK Then
 
-                Dim strCommand As String = Hex(Int((ChDialog.ChNumericUpDown.Value - 30) * 2))
+                Dim EEvalue As String = Hex(Int((ChDialog.ChNumericUpDown.Value - 30) * 2))
 
-                If Len(strCommand) = 1 Then
-                    strCommand = "0" & strCommand
+                If Len(EEvalue) = 1 Then
+                    EEvalue = "0" & EEvalue
                 End If
                 Cursor = Cursors.WaitCursor
-                WriteEE("0e", strCommand)
+                WriteEE("0e", EEvalue)
                 If SURstatus <> "Error" Then
-                    strCommand = ReadEE("0e")
-                    SURoutputText.Text = strCommand
+                    EEvalue = ReadEE("0e")
+                    SURoutputText.Text = EEvalue
 
                     If SURstatus <> "Error" Then
-                        Freq(14) = Convert.ToInt16(Mid(strCommand, 4, 2), 16)
+                        Freq(14) = Convert.ToInt16(Mid(EEvalue, 4, 2), 16)
                         EEimage(14) = Freq(14)
                         Ch14Label.Text = Str((Freq(14) / 2) + 30)
                     End If
@@ -270,19 +270,19 @@ Partial Public Class mainUSR
 
             If ChDialog.DialogResult = Windows.Forms.DialogResult.OK Then
 
-                Dim strCommand As String = Hex(Int((ChDialog.ChNumericUpDown.Value - 30) * 2))
+                Dim EEvalue As String = Hex(Int((ChDialog.ChNumericUpDown.Value - 30) * 2))
 
-                If Len(strCommand) = 1 Then
-                    strCommand = "0" & strCommand
+                If Len(EEvalue) = 1 Then
+                    EEvalue = "0" & EEvalue
                 End If
                 Cursor = Cursors.WaitCursor
-                WriteEE("0f", strCommand)
+                WriteEE("0f", EEvalue)
                 If SURstatus <> "Error" Then
-                    strCommand = ReadEE("0f")
-                    SURoutputText.Text = strCommand
+                    EEvalue = ReadEE("0f")
+                    SURoutputText.Text = EEvalue
 
                     If SURstatus <> "Error" Then
-                        Freq(15) = Convert.ToInt16(Mid(strCommand, 4, 2), 16)
+                        Freq(15) = Convert.ToInt16(Mid(EEvalue, 4, 2), 16)
                         EEimage(15) = Freq(15)
                         Ch15Label.Text = Str((Freq(15) / 2) + 30)
                     End If
@@ -307,25 +307,25 @@ Partial Public Class mainUSR
 
             If NumOfChDialog.DialogResult = Windows.Forms.DialogResult.OK Then
 
-                Dim strCommand As String = Hex(Int(NumOfChDialog.NumChNumericUpDown.Value))
+                Dim EEvalue As String = Hex(Int(NumOfChDialog.NumChNumericUpDown.Value))
                 ' Any count of 16 or more needs two hex digits and is clamped to "f", so the
                 ' device never receives more than 15 channels. For example, 20 becomes "14", then
                 ' "f", then "0f".
-                If Len(strCommand) > 1 Then
-                    strCommand = "f"
+                If Len(EEvalue) > 1 Then
+                    EEvalue = "f"
                 End If
-                strCommand = "0" & strCommand
+                EEvalue = "0" & EEvalue
 
                 Cursor = Cursors.WaitCursor
-                WriteEE(Hex(EE_CHANNELS), strCommand)
+                WriteEE(Hex(EE_CHANNELS), EEvalue)
                 If SURstatus <> "Error" Then
-                    strCommand = ReadEE(Hex(EE_CHANNELS))
-                    SURoutputText.Text = strCommand
+                    EEvalue = ReadEE(Hex(EE_CHANNELS))
+                    SURoutputText.Text = EEvalue
 
                     If SURstatus <> "Error" Then
                         ' The label shows the count read back from the device, which may differ
                         ' from the dialog value after clamping.
-                        SURchannels = Convert.ToInt16(Mid(strCommand, 4, 2), 16)
+                        SURchannels = Convert.ToInt16(Mid(EEvalue, 4, 2), 16)
                         EEimage(EE_CHANNELS) = SURchannels
                         NumberOfChLabel.Text = SURchannels
                     End If
@@ -349,21 +349,21 @@ Partial Public Class mainUSR
 
         If DelaysDialog.DialogResult = Windows.Forms.DialogResult.OK Then
 
-            Dim strCommand As String = Hex(Int(DelaysDialog.ScDelayNumericUpDown.Value))
-            If Len(strCommand) = 1 Then
-                strCommand = "0" & strCommand
+            Dim EEvalue As String = Hex(Int(DelaysDialog.ScDelayNumericUpDown.Value))
+            If Len(EEvalue) = 1 Then
+                EEvalue = "0" & EEvalue
             End If
 
             Cursor = Cursors.WaitCursor
             ' Follows the same write-then-read-back pattern as the channel frequencies, with the
             ' delay sent as a hex byte.
-            WriteEE(Hex(EE_DELAYS), strCommand)
+            WriteEE(Hex(EE_DELAYS), EEvalue)
             If SURstatus <> "Error" Then
-                strCommand = ReadEE(Hex(EE_DELAYS))
+                EEvalue = ReadEE(Hex(EE_DELAYS))
             End If
             If SURstatus <> "Error" Then
-                SURoutputText.Text = strCommand
-                SURscDelay = Convert.ToInt16(Mid(strCommand, 4, 2), 16)
+                SURoutputText.Text = EEvalue
+                SURscDelay = Convert.ToInt16(Mid(EEvalue, 4, 2), 16)
                 EEimage(EE_DELAYS) = SURscDelay
                 UpdateLabels()
             End If
