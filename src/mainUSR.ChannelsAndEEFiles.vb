@@ -383,7 +383,7 @@ Partial Public Class mainUSR
             ToolStripProgressBarDownload.Value = 0
             ToolStripProgressBarDownload.Maximum = 60
 
-            Dim EEpromFilename, line1, line2base, line3base, line4base, line5base, filename, TextLine00, TextLineaa, TextLine As String
+            Dim EEpromFilename, line1, line2base, line3base, line4base, line5base, prompt, TextLine00, TextLineaa, TextLine As String
             Dim OF1 As New OpenFileDialog
             Dim OFDresult As DialogResult
 
@@ -427,8 +427,8 @@ Partial Public Class mainUSR
             ' Strips the first and last characters, which are the brackets Save writes around the
             ' id. line1 must hold at least two characters, or Mid gets a negative length and
             ' throws outside the Try.
-            filename = "Clone from USR s/n " & Mid(line1, 2, Len(line1) - 2) & " ?"
-            Dim myCloneResult As Integer = MsgBox(filename, vbYesNo, "Clone")
+            prompt = "Clone from USR s/n " & Mid(line1, 2, Len(line1) - 2) & " ?"
+            Dim myCloneResult As Integer = MsgBox(prompt, vbYesNo, "Clone")
             ' Declining leaves the device untouched, since nothing has been written before this
             ' point.
             If myCloneResult = vbNo Then Exit Sub
